@@ -1,0 +1,194 @@
+Imports System.IO
+Imports Newtonsoft.Json
+Imports Prendario.Cliente
+Imports Prendario.Universal.clsUniversal
+Imports Prendario.Contrato
+Imports Prendario.Contrato.clsContrato
+Imports Prendario.Dinero.clsDinero
+Imports prendario.printer
+Imports Prendario.Universal
+
+Public Class BuscaCliente
+    Dim mousePoniter As Point
+
+    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+        Me.Close()
+        Me.Dispose()
+
+    End Sub
+
+    Sub New()
+        ' LLAMADA REQUERIDA POR EL DISEÑADOR.
+        InitializeComponent()
+        ' INICIALIZAR ASÍONA DESPUÉS DE HAR UNA LLAMADA A InitializeComponent().
+        AddHandler Me.FormClosing, Sub()
+                                       ' Every settings key written by a menu action is removed
+                                       ' when the form closes, so stored selections last only
+                                       ' while this screen is open.
+                                       regSettingsData.ForEach(AddressOf removeDataSetting)
+                                       regSettingsData = New List(Of String)
+                                   End Sub
+        ' The client list is loaded before the menus are built, and the grid handlers are attached
+        ' afterwards.
+        loadClientes()
+        AddHandler txtRead.KeyPress, AddressOf openContractFromKeyboardEvent
+        AddHandler GridClientes.MouseMove, AddressOf curpCache
+        addMenus()
+
+    End Sub
+
+    Private Sub addMenus()
+        PrintConsole("Se Inicia carga de Menús", typeOfLog.informative)
+        Dim newMenuStrip As New ContextMenuStrip
+
+        newMenuStrip.ImageScalingSize = New Size(35, 35)
+        Try
+            ' If the file is missing or unreadable, only an error is logged and the menus already
+            ' in CustomMenus are kept (none on first load).
+            CustomMenus = JsonConvert.DeserializeObject(Of List(Of GridMenus))((Function() File.ReadAllText("sel_menus.json"))())
+
+        Catch ex As Exception
+            PrintConsole("Error al cargar el Menú", typeOfLog.errors)
+        End Try
+
+        For Each sMainMenu As GridMenus In CustomMenus
+            Dim lastmenu As New ToolStripMenuItem(sMainMenu.label)
+            Dim executable = True
+            lastmenu.Image = My.Resources.cliente
+            lastmenu.Tag = sMainMenu.nombre
+            lastmenu.ImageScaling = ToolStripItemImageScaling.SizeToFit
+            lastmenu.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
+            ' An item that has submenus only opens its dropdown; it gets a Click handler only when
+            ' the list is empty.
+            For Each subm In sMainMenu.subMenus
+                Dim nM As New ToolStripMenuItem(subm.label)
+                nM.Tag = subm.nombre
+                lastmenu.DropDownItems.Add(nM)
+                executable = False
+                AddHandler nM.Click, AddressOf menuAction
+            Next
+
+            If executable Then AddHandler lastmenu.Click, AddressOf menuAction
+            lastmenu.Text &= " ::: " & (Function()
+                                            ' The key falls back to "NOTHING" or "EMPTY" so
+                                            ' GetSetting always gets a non-empty key name.
+                                            Dim clientJSON As String = GetSetting("Prendario", "Data", (Function()
+                                                                                                           If sMainMenu.value Is Nothing Then
+                                                                                                               Return "NOTHING"
+                                                                                                           ElseIf sMainMenu.value.Length <= 0 Then
+                                                                                                               Return "EMPTY"
+                                                                                                           Else
+                                                                                                               Return sMainMenu.value
+                                                                                                           End If
+                                                                                                       End Function)())
+                                            ' GetSetting returns an empty string when nothing is
+                                            ' stored, so the label then shows no client name.
+                                            If clientJSON.Length > 0 Then
+                                                Dim objCliente = JsonConvert.DeserializeObject(Of clsCliente)(clientJSON)
+                                                Return objCliente.nombre
+                                            Else
+                                                Return String.Empty
+                                            End If
+                                        End Function)()
+            newMenuStrip.Items.Add(lastmenu)
+        Next
+        GridClientes.ContextMenuStrip = newMenuStrip
+
+    End Sub
+
+    Private Sub menuAction(sender As Object, e As EventArgs)
+
+        ' Top-level items are matched by Tag first; a miss means the sender is a submenu, found
+        ' through its parent's Tag.
+        Dim selectMenu = CustomMenus.Find(Function(x) x.nombre = sender.tag)
+        If selectMenu Is Nothing Then
+            selectMenu = CustomMenus.Find(Function(x) x.nombre = sender.OwnerItem.tag).subMenus.Find(Function(x) x.nombre = sender.tag)
+        End If
+        Select Case selectMenu.nombre
+
+            ' "EXECUTE" runs a module with value and mainArg instead of storing the client.
+            Case "EXECUTE"
+                executeModule(selectMenu.value, selectMenu.mainArg)
+            Case Else
+                ' Uses the CURP captured when the row's context menu opened.
+                Dim selected As clsCliente = ClienteSource.Find(Function(x) x.curp = CURP_PRE_SELECT)
+                SaveSetting("Prendario", "Data", selectMenu.value, (Function()
+
+                                                                        Dim value = String.Empty
+                                                                        ' A delete entry stores an empty string, which
+                                                                        ' clears the name shown on the menu.
+                                                                        If Not selectMenu.delete Then
+                                                                            value = selected.toJSON()
+                                                                        End If
+                                                                        Return value
+                                                                    End Function)())
+                ' The key is recorded so it is removed when the form closes.
+                regSettingsData.Add(selectMenu.value)
+                ' The menus are rebuilt so their labels show the newly stored client.
+                addMenus()
+        End Select
+
+    End Sub
+    Dim CURP_PRE_SELECT As String
+#Region "Carga Lista Clientes"
+    Dim ClienteSource As List(Of clsCliente)
+    Dim CustomMenus As New List(Of GridMenus)
+    Private Sub loadClientes()
+        Dim clientListJSON = WebRequestStringWithURL("http://localhost/prendario-api/getClientList.php", Nothing)
+
+        ' The web request helper returns the literal "error" on failure; a single placeholder row
+        ' shows the message in the grid.
+        If clientListJSON = "error" Then
+            PrintConsole("No se Pudo Cargar la lista de Clientes", typeOfLog.errors)
+            Dim noDataCte As List(Of clsCliente)
+            noDataCte = New List(Of clsCliente)
+            noDataCte.Add(New clsCliente("Error...", Nothing, "Ocurrio un error al cargar la lista de clientes", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, Nothing))
+            ClienteSource = noDataCte
+        Else
+            ClienteSource = JsonConvert.DeserializeObject(Of List(Of clsCliente))(clientListJSON)
+        End If
+
+        GridClientes.DataSource = ClienteSource
+        ShowColumnsForDataGrid(GridClientes, {"curp", "nombre", "domicilio", "telefono", "email", "sucursal", "fecha"})
+        adjustGrid(GridClientes, "domicilio")
+    End Sub
+
+    Private Sub txtRead_TextChanged(sender As Object, e As EventArgs) Handles txtRead.TextChanged
+        Dim nombre = txtRead.Text
+        ' Contract-like input leaves the last filter in place. Contains is case-sensitive, and the
+        ' box forces upper case.
+        If Not isContrato(nombre) Then
+            GridClientes.DataSource = ClienteSource.Where(Function(cliente) cliente.nombre.Contains(nombre)).ToList
+        End If
+    End Sub
+
+#End Region
+
+#Region "Menu Contextual"
+
+    Private Sub GridClientes_RowContextMenuStripNeeded(sender As Object, e As DataGridViewRowContextMenuStripNeededEventArgs) Handles GridClientes.RowContextMenuStripNeeded
+        ' Selects the row under the cursor so SelectedRows(0) is that row; MultiSelect is off.
+        GridClientes.Rows(e.RowIndex).Selected = True
+        CURP_PRE_SELECT = GridClientes.SelectedRows(0).Cells("curp").Value
+        SaveSetting("Prendario", "Data", "pre_select_curp", CURP_PRE_SELECT)
+        GridClientes.ContextMenuStrip.Show(mousePoniter)
+
+    End Sub
+#End Region
+
+    Private Sub openContractFromKeyboardEvent(sender As Object, e As KeyPressEventArgs)
+
+        Dim contrato As String = txtRead.Text
+        ' Escape asks for the number in a box prefilled with the typed text; Enter uses the text
+        ' as typed.
+        If e.KeyChar = Chr(Keys.Escape) Then
+            contrato = InputBox("Ingresa Numero de Contrato", "Ingresa Contrato", contrato)
+        End If
+        If e.KeyChar = Chr(Keys.Enter) Or e.KeyChar = Chr(Keys.Escape) Then
+            If isContrato(contrato) Then
+                PrintConsole(String.Format("Se Ingresa Contrato    :   {0}", contrato), typeOfLog.informative)
+            End If
+        End If
+
+    End Sub
+End Class
