@@ -108,7 +108,7 @@ Public Class BuscaCliente
 
             ' "EXECUTE" runs a module with value and mainArg instead of storing the client.
             Case "EXECUTE"
-                executeModule(selectMenu.value, selectMenu.mainArg)
+                executeModule(selectMenu.value, {selectMenu.mainArg})
             Case Else
                 ' Uses the CURP captured when the row's context menu opened.
                 Dim selected As clsCliente = ClienteSource.Find(Function(x) x.curp = CURP_PRE_SELECT)
@@ -149,6 +149,11 @@ Public Class BuscaCliente
         End If
 
         GridClientes.DataSource = ClienteSource
+    End Sub
+
+    Private Sub GridClientes_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles GridClientes.DataBindingComplete
+        ' The grid rebuilds its columns on each binding (on Show and on every filter), so the
+        ' chosen columns are set again each time.
         ShowColumnsForDataGrid(GridClientes, {"curp", "nombre", "domicilio", "telefono", "email", "sucursal", "fecha"})
         adjustGrid(GridClientes, "domicilio")
     End Sub
@@ -166,6 +171,13 @@ Public Class BuscaCliente
 
 #Region "Menu Contextual"
 
+    Private Sub GridClientes_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles GridClientes.CellMouseDown
+        ' Mono never raises RowContextMenuStripNeeded, so a right-click on a row raises it here.
+        If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 Then
+            GridClientes_RowContextMenuStripNeeded(sender, New DataGridViewRowContextMenuStripNeededEventArgs(e.RowIndex))
+        End If
+    End Sub
+
     Private Sub GridClientes_RowContextMenuStripNeeded(sender As Object, e As DataGridViewRowContextMenuStripNeededEventArgs) Handles GridClientes.RowContextMenuStripNeeded
         ' Selects the row under the cursor so SelectedRows(0) is that row; MultiSelect is off.
         GridClientes.Rows(e.RowIndex).Selected = True
@@ -173,6 +185,11 @@ Public Class BuscaCliente
         SaveSetting("Prendario", "Data", "pre_select_curp", CURP_PRE_SELECT)
         GridClientes.ContextMenuStrip.Show(mousePoniter)
 
+    End Sub
+
+    Private Sub curpCache(sender As Object, e As MouseEventArgs)
+        ' The row menu is shown where the pointer is, in screen coordinates.
+        mousePoniter = Cursor.Position
     End Sub
 #End Region
 

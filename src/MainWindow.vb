@@ -58,7 +58,7 @@ Public Class MainWindow
         thisWindow.Show()
     End Sub
 
-    Private Sub btnMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.Click
         openWindow(New moneyForm)
     End Sub
 
