@@ -92,7 +92,10 @@ Public Class BuscaCliente
                                         End Function)()
             newMenuStrip.Items.Add(lastmenu)
         Next
+        Dim oldMenuStrip = GridClientes.ContextMenuStrip
         GridClientes.ContextMenuStrip = newMenuStrip
+        ' The replaced strip is released with its items.
+        If oldMenuStrip IsNot Nothing Then oldMenuStrip.Dispose()
 
     End Sub
 
@@ -112,7 +115,14 @@ Public Class BuscaCliente
             Case Else
                 ' Uses the CURP captured when the row's context menu opened.
                 Dim selected As clsCliente = ClienteSource.Find(Function(x) x.curp = CURP_PRE_SELECT)
-                SaveSetting("Prendario", "Data", selectMenu.value, (Function()
+                ' With no row right-clicked there is no client to store; a delete still goes on.
+                If selected Is Nothing AndAlso Not selectMenu.delete Then
+                    PrintConsole("No hay un cliente seleccionado", typeOfLog.errors)
+                    Exit Sub
+                End If
+                ' The key falls back as in the menu label, so SaveSetting never gets an empty key name.
+                Dim key = If(selectMenu.value Is Nothing, "NOTHING", If(selectMenu.value.Length <= 0, "EMPTY", selectMenu.value))
+                SaveSetting("Prendario", "Data", key, (Function()
 
                                                                         Dim value = String.Empty
                                                                         ' A delete entry stores an empty string, which
@@ -123,7 +133,7 @@ Public Class BuscaCliente
                                                                         Return value
                                                                     End Function)())
                 ' The key is recorded so it is removed when the form closes.
-                regSettingsData.Add(selectMenu.value)
+                regSettingsData.Add(key)
                 ' The menus are rebuilt so their labels show the newly stored client.
                 addMenus()
         End Select

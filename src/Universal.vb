@@ -26,6 +26,8 @@ Public Class Universal
         Catch ex As Exception
             PrintConsole(String.Format("Error al iniciar proceso {0}", filename), typeOfLog.Err)
         End Try
+        ' Only the handle is released; the started program keeps running.
+        module1.Dispose()
     End Sub
 
     Public Shared Function getExePath(filename As String) As String

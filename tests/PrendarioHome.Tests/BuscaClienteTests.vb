@@ -100,10 +100,12 @@ Public Class BuscaClienteTests
     End Sub
 
     <Fact>
-    Public Sub RowMenu_StoresReplacesAndClearsClients_AndCloseDeletesKeys()
+    Public Sub RowMenu_NeedsARow_StoresReplacesAndClearsClients_AndCloseDeletesKeys()
         Using mw = Abrir()
             Dim busca = Inicio(mw)
             Dim grid = busca.GridClientes
+            grid.ContextMenuStrip.Items(0).PerformClick()
+            Assert.Contains("[errors] No hay un cliente seleccionado", mw.ConsoleDebug.Text)
             ClicDerecho(grid, 1)
             Assert.True(grid.Rows(1).Selected)
             Assert.Equal(clientes(1).curp, GetSetting("Prendario", "Data", "pre_select_curp"))
