@@ -9,7 +9,7 @@ Imports prendario.printer
 Imports Prendario.Universal
 
 Public Class BuscaCliente
-    Dim mousePoniter As Point
+    Dim mousePointer As Point
 
     Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Me.Close()
@@ -20,7 +20,7 @@ Public Class BuscaCliente
     Sub New()
         ' LLAMADA REQUERIDA POR EL DISEÑADOR.
         InitializeComponent()
-        ' INICIALIZAR ASÍONA DESPUÉS DE HAR UNA LLAMADA A InitializeComponent().
+        ' AGREGUE CUALQUIER INICIALIZACIÓN DESPUÉS DE LA LLAMADA A InitializeComponent().
         AddHandler Me.FormClosing, Sub()
                                        ' Every settings key written by a menu action is removed
                                        ' when the form closes, so stored selections last only
@@ -32,7 +32,7 @@ Public Class BuscaCliente
         ' afterwards.
         loadClientes()
         AddHandler txtRead.KeyPress, AddressOf openContractFromKeyboardEvent
-        AddHandler GridClientes.MouseMove, AddressOf curpCache
+        AddHandler GridClientes.MouseMove, AddressOf cacheMousePointer
         addMenus()
 
     End Sub
@@ -52,24 +52,24 @@ Public Class BuscaCliente
         End Try
 
         For Each sMainMenu As GridMenus In CustomMenus
-            Dim lastmenu As New ToolStripMenuItem(sMainMenu.label)
+            Dim mainMenuItem As New ToolStripMenuItem(sMainMenu.label)
             Dim executable = True
-            lastmenu.Image = My.Resources.cliente
-            lastmenu.Tag = sMainMenu.nombre
-            lastmenu.ImageScaling = ToolStripItemImageScaling.SizeToFit
-            lastmenu.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
+            mainMenuItem.Image = My.Resources.cliente
+            mainMenuItem.Tag = sMainMenu.nombre
+            mainMenuItem.ImageScaling = ToolStripItemImageScaling.SizeToFit
+            mainMenuItem.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
             ' An item that has submenus only opens its dropdown; it gets a Click handler only when
             ' the list is empty.
             For Each subm In sMainMenu.subMenus
-                Dim nM As New ToolStripMenuItem(subm.label)
-                nM.Tag = subm.nombre
-                lastmenu.DropDownItems.Add(nM)
+                Dim subMenuItem As New ToolStripMenuItem(subm.label)
+                subMenuItem.Tag = subm.nombre
+                mainMenuItem.DropDownItems.Add(subMenuItem)
                 executable = False
-                AddHandler nM.Click, AddressOf menuAction
+                AddHandler subMenuItem.Click, AddressOf menuAction
             Next
 
-            If executable Then AddHandler lastmenu.Click, AddressOf menuAction
-            lastmenu.Text &= " ::: " & (Function()
+            If executable Then AddHandler mainMenuItem.Click, AddressOf menuAction
+            mainMenuItem.Text &= " ::: " & (Function()
                                             ' The key falls back to "NOTHING" or "EMPTY" so
                                             ' GetSetting always gets a non-empty key name.
                                             Dim clientJSON As String = GetSetting("Prendario", "Data", (Function()
@@ -90,7 +90,7 @@ Public Class BuscaCliente
                                                 Return String.Empty
                                             End If
                                         End Function)()
-            newMenuStrip.Items.Add(lastmenu)
+            newMenuStrip.Items.Add(mainMenuItem)
         Next
         Dim oldMenuStrip = GridClientes.ContextMenuStrip
         GridClientes.ContextMenuStrip = newMenuStrip
@@ -193,13 +193,13 @@ Public Class BuscaCliente
         GridClientes.Rows(e.RowIndex).Selected = True
         CURP_PRE_SELECT = GridClientes.SelectedRows(0).Cells("curp").Value
         SaveSetting("Prendario", "Data", "pre_select_curp", CURP_PRE_SELECT)
-        GridClientes.ContextMenuStrip.Show(mousePoniter)
+        GridClientes.ContextMenuStrip.Show(mousePointer)
 
     End Sub
 
-    Private Sub curpCache(sender As Object, e As MouseEventArgs)
+    Private Sub cacheMousePointer(sender As Object, e As MouseEventArgs)
         ' The row menu is shown where the pointer is, in screen coordinates.
-        mousePoniter = Cursor.Position
+        mousePointer = Cursor.Position
     End Sub
 #End Region
 
