@@ -8,9 +8,9 @@ Public Class Universal
         If args Is Nothing Then ReDim args(-1)
         ' getExePath returns "" if combining fails, and Start then fails too.
         filename = getExePath(filename)
-        Dim module1 As New Process
-        module1.StartInfo.FileName = filename
-        module1.StartInfo.Arguments = (
+        Dim moduleProcess As New Process
+        moduleProcess.StartInfo.FileName = filename
+        moduleProcess.StartInfo.Arguments = (
             New Func(Of String)(Function()
                                     Dim sb As New System.Text.StringBuilder
                                     For Each arg In args
@@ -22,24 +22,22 @@ Public Class Universal
                                 End Function)).Invoke()
         ' A failed start is only logged; the caller is not told.
         Try
-            module1.Start()
+            moduleProcess.Start()
         Catch ex As Exception
             PrintConsole(String.Format("Error al iniciar proceso {0}", filename), typeOfLog.Err)
         End Try
         ' Only the handle is released; the started program keeps running.
-        module1.Dispose()
+        moduleProcess.Dispose()
     End Sub
 
     Public Shared Function getExePath(filename As String) As String
-        Return (New Func(Of String)(Function()
-                                        Dim retval As String = String.Empty
-                                        Try
-                                            retval = My.Computer.FileSystem.CombinePath(Valores.exePath, filename)
-                                        Catch ex As Exception
-                                            PrintConsole(String.Format("Error al combinar paths: {0}, {1}", Valores.exePath, filename), typeOfLog.Err)
-                                        End Try
-                                        Return retval
-                                    End Function)).Invoke()
+        Dim retval As String = String.Empty
+        Try
+            retval = My.Computer.FileSystem.CombinePath(Valores.exePath, filename)
+        Catch ex As Exception
+            PrintConsole(String.Format("Error al combinar paths: {0}, {1}", Valores.exePath, filename), typeOfLog.Err)
+        End Try
+        Return retval
 
     End Function
 
