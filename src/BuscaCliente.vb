@@ -45,7 +45,7 @@ Public Class BuscaCliente
         Try
             ' If the file is missing or unreadable, only an error is logged and the menus already
             ' in CustomMenus are kept (none on first load).
-            CustomMenus = JsonConvert.DeserializeObject(Of List(Of GridMenus))((Function() File.ReadAllText("sel_menus.json"))())
+            CustomMenus = JsonConvert.DeserializeObject(Of List(Of GridMenus))(File.ReadAllText("sel_menus.json"))
 
         Catch ex As Exception
             PrintConsole("Error al cargar el Menú", typeOfLog.errors)

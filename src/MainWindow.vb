@@ -63,10 +63,7 @@ Public Class MainWindow
     End Sub
 
     Private Sub DotacionItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DotacionItem.Click
-        Dim result As Boolean = Prendario.Dinero.clsDinero.DotacionCaja()
-        If result Then
-
-        End If
+        Prendario.Dinero.clsDinero.DotacionCaja()
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage

@@ -22,8 +22,8 @@ Public Class clsCliente
         _email = If(email Is Nothing, "", email)
         _sucursal = If(sucursal Is Nothing, "", sucursal)
         _fotos = If(fotos Is Nothing, "", fotos)
-        _gracia = If(gracia = 0, 0, gracia)
-        _oficial = If(oficial = 0, 0, oficial)
+        _gracia = gracia
+        _oficial = oficial
         ' The value is converted to DateTime on assignment; with Nothing it becomes 2000-01-01 at
         ' midnight, and any value that cannot be converted throws here.
         _fecha = If(fecha Is Nothing, "2000-01-01", fecha)
